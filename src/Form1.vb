@@ -443,8 +443,8 @@ Public Class Form1
         'Write out as MIF data to file as required
         'Strip necessary attribute information for MID
 
-        datumStr = cmbFaultDatum.SelectedItem
-        datumNum = cmbFaultCM.SelectedItem
+        datumStr = cmbFaultDatum.Text
+        datumNum = cmbFaultCM.Text
         scale_fac = "0.9996"
         false_x = "500000"
         false_y = "10000000"
