@@ -426,8 +426,7 @@ Public Class Form1
         'User parameters
         inPath = txtFalFile.Text
         outPath = txtFalOut.Text
-        ' Cuts at the first dot anywhere in the path, not the last.
-        mifPath = txtFalOut.Text.Remove(txtFalOut.Text.IndexOf("."))
+        mifPath = txtFalOut.Text.Remove(txtFalOut.Text.LastIndexOf("."))
         mifPath = mifPath + ".mid"
 
         srFault = New System.IO.StreamReader(inPath)
@@ -582,13 +581,14 @@ Public Class Form1
             swOut.WriteLine("Pen (1, 2, 0)")
 
             ' After the points comes EOFFL (end), the next FAULT, or other lines that are skipped
-            ' up to the next FAULT.
+            ' up to the next FAULT or EOFFL.
             If lineStr.StartsWith("EOFFL") Then  'If end of file, end loop
                 endOfFile = True
             ElseIf Not lineStr.StartsWith("FAULT") Then
                 Do
                     lineStr = srFault.ReadLine
-                Loop Until lineStr.StartsWith("FAULT")
+                Loop Until lineStr.StartsWith("FAULT") Or lineStr.StartsWith("EOFFL")
+                endOfFile = lineStr.StartsWith("EOFFL")
             End If
 
         Loop Until endOfFile
@@ -637,7 +637,7 @@ Public Class Form1
 
     Private Sub bttnFalCopy_Click() Handles bttnFalCopy.Click
         If txtFalFile.Text.Contains(".") Then
-            txtFalOut.Text = txtFalFile.Text.Remove(txtFalFile.Text.IndexOf(".")) + ".mif"
+            txtFalOut.Text = txtFalFile.Text.Remove(txtFalFile.Text.LastIndexOf(".")) + ".mif"
         ElseIf txtFalFile.Text.Length > 4 Then
             txtFalOut.Text = txtFalFile.Text.Remove(txtFalFile.Text.Length - 4, 4) & ".mif"
         End If

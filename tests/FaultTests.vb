@@ -56,7 +56,7 @@ Public Class FaultTests
     <Fact>
     Public Sub Start_WritesOneObjectAndRowPerFault()
         Using form = OpenFaultTab()
-            form.txtFalFile.Text = WriteFal(NewFolder(), True)
+            form.txtFalFile.Text = WriteFal(Directory.CreateDirectory(Path.Combine(NewFolder(), "v1.2")).FullName, True)
             form.bttnFalCopy.PerformClick()
             form.bttnFalLoad.PerformClick()
             form.bttnFaultStart.PerformClick()
@@ -67,7 +67,7 @@ Public Class FaultTests
             Assert.Equal("Data|Region 1|4|    500000    7000000|    500100    7000000|    500100    7000100|    500000    7000000|Pen (1, 2, 0)|" &
                          "PLine 2|    500200    7000200|    500300    7000300|Pen (1, 2, 0)|PLine 2|    500400    7000400|    500500    7000500|Pen (1, 2, 0)",
                          String.Join("|", mif.Skip(8)))
-            Assert.Equal({"Alpha,POLYL", "CLINE,CLINE", "FTRAC,FTRAC"}, File.ReadAllLines(form.txtFalOut.Text.Replace(".mif", ".mid")))
+            Assert.Equal({"Alpha,POLYL", "CLINE,CLINE", "FTRAC,FTRAC"}, File.ReadAllLines(form.txtFalFile.Text.Replace(".fal", ".mid")))
         End Using
     End Sub
 
@@ -98,7 +98,8 @@ Public Class FaultTests
 
     ''' <summary>
     ''' Writes faults.fal: a POLYL fault with a PNAME, a DELETED fault, a CLINE fault followed by a
-    ''' line that is skipped, and an FTRAC fault whose PNAME is empty.
+    ''' line that is skipped, and an FTRAC fault whose PNAME is empty,
+    ''' followed by a line that is skipped before EOFFL.
     ''' </summary>
     Private Shared Function WriteFal(ByVal folder As String, ByVal withCrswk As Boolean) As String
         Dim fal = Path.Combine(folder, "faults.fal")
@@ -107,7 +108,7 @@ Public Class FaultTests
             " 500000 7000000 0", " 500100 7000000 0", " 500100 7000100 0", " 500000 7000000 0",
             "FAULT 1 0 0 2 0 CLINE DELETED", "CLINE 1 2 DELETED", " 0 DELETED", " 1 2 DELETED", " 3 4 DELETED",
             "FAULT 1 0 0 3 0 CLINE", "CLINE 1 2", " 0", " 500200 7000200 0", " 500300 7000300 0", "ENDFT",
-            "FAULT 1 0 0 4 0 FTRAC", "PNAME 4", "FTRAC 1 2", " 0", " 500400 7000400", " 500500 7000500", "EOFFL"}))
+            "FAULT 1 0 0 4 0 FTRAC", "PNAME 4", "FTRAC 1 2", " 0", " 500400 7000400", " 500500 7000500", "ENDFT", "EOFFL"}))
         Return fal
     End Function
 End Class
