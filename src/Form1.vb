@@ -158,7 +158,7 @@ Public Class Form1
                 multi = Val(Trim(input_line.Remove(0, 15)))
                 input_line = srin.ReadLine
             ElseIf input_line.StartsWith("Region") Then         'Presumably always single
-                multi = Val(Trim(input_line.Remove(0, 8)))
+                multi = Val(Trim(input_line.Remove(0, 6)))
                 input_line = srin.ReadLine
             ElseIf input_line.StartsWith("Pline") Then
                 ' For a single "Pline n" the count is on the same line, so stripping "Pline"
@@ -194,7 +194,7 @@ Public Class Form1
             'Repeat until end of pline section or end of file
             Do
                 input_line = srin.ReadLine
-            Loop Until input_line.StartsWith("Pline") Or input_line.StartsWith("Region") Or srin.EndOfStream
+            Loop Until srin.EndOfStream OrElse input_line.StartsWith("Pline") OrElse input_line.StartsWith("Region")
 
             If srin.EndOfStream Then    'Terminate Program
                 end_file = True         'Only chance if end is on a pline

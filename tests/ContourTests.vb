@@ -123,7 +123,7 @@ Public Class ContourTests
         Return String.Join("|", {"", value, "100000", "3000000", "900000", "9000000", index.ToString(), points.Length.ToString()}.Concat(points)) & "|"
     End Function
 
-    ''' <summary>Writes top.mif (a Pline, a Pline Multiple and a Region) and its top.mid.</summary>
+    ''' <summary>Writes top.mif (a Pline, a Pline Multiple and a Region that ends the file) and its top.mid.</summary>
     Private Shared Function WriteMif(ByVal folder As String) As String
         Dim mif = Path.Combine(folder, "top.mif")
         File.WriteAllLines(mif, {"Version 300", "Charset ""WindowsLatin1""", "Delimiter "",""",
@@ -132,8 +132,7 @@ Public Class ContourTests
             "Pline 2", "500000 7000000", "500100 7000100", "    Pen (1,2,0)",
             "Pline Multiple 2", "  2", "500200 7000200", "500300 7000300",
             "  3", "500400 7000400", "500500 7000500", "500600 7000600", "    Pen (1,2,0)",
-            "Region  1", "  3", "500700 7000700", "500800 7000800", "500700 7000700",
-            "    Pen (1,2,0)", "    Brush (1,0,16777215)"})
+            "Region 1", "  3", "500700 7000700", "500800 7000800", "500700 7000700"})
         File.WriteAllLines(Path.Combine(folder, "top.mid"), {"1,1200,A", "2,1250,B", "3,1300,C"})
         Return mif
     End Function
