@@ -408,7 +408,7 @@ Public Class Form1
         Dim valueColumn As Integer      'Which MID column has matching values
 
         Dim datumStr As String          'Datum value (text)
-        Dim datumNum As String          'Datum value (numeric)
+        Dim centMer As String           'Central meridian value
         Dim lineStr As String           'Line by line input string
         Dim faultType As String         'Fault type
         Dim srFault As System.IO.StreamReader   'Fault file reader
@@ -443,7 +443,7 @@ Public Class Form1
         'Strip necessary attribute information for MID
 
         datumStr = cmbFaultDatum.Text
-        datumNum = cmbFaultCM.Text
+        centMer = cmbFaultCM.Text
         scale_fac = "0.9996"
         false_x = "500000"
         false_y = "10000000"
@@ -462,8 +462,8 @@ Public Class Form1
                 ' the next "]".
                 datumStr = lineStr.Remove(0, lineStr.IndexOf(""""c) + 1)
                 datumStr = datumStr.Remove(datumStr.IndexOf(" "c))
-                datumNum = lineStr.Remove(0, lineStr.IndexOf("one "))
-                datumNum = datumNum.Remove(datumNum.IndexOf(""""c)).Remove(0, 4)
+                centMer = lineStr.Remove(0, lineStr.IndexOf("one "))
+                centMer = centMer.Remove(centMer.IndexOf(""""c)).Remove(0, 4)
                 scale_fac = lineStr.Remove(0, lineStr.IndexOf("scale_factor")).Remove(0, 14)
                 scale_fac = scale_fac.Remove(scale_fac.IndexOf("]"))
                 false_x = lineStr.Remove(0, lineStr.IndexOf("false_easting")).Remove(0, 15)
@@ -471,7 +471,7 @@ Public Class Form1
                 false_y = lineStr.Remove(0, lineStr.IndexOf("false_northing")).Remove(0, 16)
                 false_y = false_y.Remove(false_y.IndexOf("]"))
                 'Central Meridian calculation
-                datumNum = Str(Val(datumNum) * 6 - 183)
+                centMer = Str(Val(centMer) * 6 - 183)
             End If
             ' ELSTS ends the header and must be present, or ReadLine returns Nothing and the
             ' checks throw.
@@ -494,7 +494,7 @@ Public Class Form1
         swOut.WriteLine("Charset ""WindowsLatin1""")
         swOut.WriteLine("Delimiter"",""")
         swOut.WriteLine("Index 1")
-        swOut.WriteLine("CoordSys Earth Projection  8," & datumStr & ", ""m""," & datumNum & ", 0, " & _
+        swOut.WriteLine("CoordSys Earth Projection  8," & datumStr & ", ""m""," & centMer & ", 0, " & _
                         scale_fac & ", " & false_x & ", " & _
                         false_y)
         swOut.WriteLine("Columns 2")
@@ -677,7 +677,7 @@ Public Class Form1
     Private Sub bttnFalLoad_Click() Handles bttnFalLoad.Click
         Dim srFault As System.IO.StreamReader
         Dim lineStr As String
-        Dim datumNum As String
+        Dim centMer As String
         Dim datumStr As String
 
         If txtFalFile.Text.Equals("") Or Not txtFalFile.Text.Contains(".") Or Not txtFalFile.Text.EndsWith(".fal") Then
@@ -695,10 +695,10 @@ Public Class Form1
 
                 datumStr = lineStr.Remove(0, lineStr.IndexOf(""""c) + 1)
                 datumStr = datumStr.Remove(datumStr.IndexOf(" "c))
-                datumNum = lineStr.Remove(0, lineStr.IndexOf("one "))
-                datumNum = datumNum.Remove(datumNum.IndexOf(""""c)).Remove(0, 4)
+                centMer = lineStr.Remove(0, lineStr.IndexOf("one "))
+                centMer = centMer.Remove(centMer.IndexOf(""""c)).Remove(0, 4)
                 'Central Meridian calculation
-                datumNum = Str(Val(datumNum) * 6 - 183)
+                centMer = Str(Val(centMer) * 6 - 183)
 
                 If datumStr.Equals("AGD66") Then
                     datumStr = "12"
@@ -710,7 +710,7 @@ Public Class Form1
                     datumStr = "116"
                 End If
 
-                cmbFaultCM.Text = datumNum
+                cmbFaultCM.Text = centMer
                 cmbFaultDatum.Text = datumStr
                 ' Shows only the file name, the text after the last backslash.
                 txtFalStatus.Text = txtFalFile.Text.Remove(0, txtFalFile.Text.LastIndexOf("\") + 1) & " projection information loaded"
