@@ -405,7 +405,7 @@ Public Class Form1
     Private Sub fal2mif()
         Dim inPath As String            'Fault File path (input)
         Dim outPath As String           'MIF File path (output)
-        Dim valueColumn As Integer      'Which MID column has matching values
+        Dim faultNum As Integer         'Fault number
 
         Dim datumStr As String          'Datum value (text)
         Dim centMer As String           'Central meridian value
@@ -414,28 +414,28 @@ Public Class Form1
         Dim srFault As System.IO.StreamReader   'Fault file reader
         Dim swOut As System.IO.StreamWriter     'MIF file writer
         Dim swMOut As System.IO.StreamWriter    'MID file writer
-        Dim strOut As String            'Output string
+        Dim dataType As String          'Data type (DATYP)
         Dim pointNum As Integer         'Number of points on fault
         Dim scale_fac As String         'ElvoVio scale factor
         Dim false_x As String           'ElvoVio false easting
         Dim false_y As String           'ElvoVio false northing
-        Dim i As Integer
-        Dim mifPath As String           'MID path form MIF output file path
+        Dim coordType As Integer        'Coordinate type (CRDTP)
+        Dim midPath As String           'MID path from MIF output file path
         Dim endOfFile As Boolean
 
         'User parameters
         inPath = txtFalFile.Text
         outPath = txtFalOut.Text
-        mifPath = txtFalOut.Text.Remove(txtFalOut.Text.LastIndexOf("."))
-        mifPath = mifPath + ".mid"
+        midPath = txtFalOut.Text.Remove(txtFalOut.Text.LastIndexOf("."))
+        midPath = midPath + ".mid"
 
         srFault = New System.IO.StreamReader(inPath)
         swOut = New System.IO.StreamWriter(outPath)
-        swMOut = New System.IO.StreamWriter(mifPath)
+        swMOut = New System.IO.StreamWriter(midPath)
 
         'Preset Value
-        strOut = ""
-        i = 1
+        dataType = ""
+        coordType = 1
         endOfFile = False
 
         'Read values from file, strip into lines
@@ -451,10 +451,10 @@ Public Class Form1
         Do
             lineStr = srFault.ReadLine()
             If lineStr.StartsWith("DATYP") Then
-                returnField(lineStr, 2, strOut)
+                returnField(lineStr, 2, dataType)
             End If
             If lineStr.StartsWith("CRDTP") Then
-                returnField(lineStr, 2, i)
+                returnField(lineStr, 2, coordType)
             End If
             If lineStr.StartsWith("CRSWK") Then 'Datum and projection info
                 ' Datum runs from the first quote to the next space; the zone follows "one " up to
@@ -512,8 +512,8 @@ Public Class Form1
             End If
 
             'FAULT NO.
-            valueColumn = 1
-            returnField(lineStr, 5, valueColumn)
+            faultNum = 1
+            returnField(lineStr, 5, faultNum)
 
             'FAULT FORMAT
             faultType = ""
