@@ -243,7 +243,7 @@ Public Class Form1
         Dim centMer As String       'Central meridian value
         Dim datum As String         'Datum value
         Dim cont_val As String
-        Dim no_lines As Integer     'Number of pline per contour value
+        Dim no_lines As Integer     'Number of contours, then points per contour
         Dim i As Integer            'Counting variables
         Dim j As Integer
 
